@@ -228,6 +228,7 @@ Partial Class LicenseEntryForm
         Me.FlowLayoutPanel1.Controls.Add(Me.Label2)
         Me.FlowLayoutPanel1.Controls.Add(Me.LicenseAgreementPanel)
         Me.FlowLayoutPanel1.Controls.Add(Me.FlowLayoutPanel2)
+        Me.FlowLayoutPanel1.AutoScroll = True
         Me.FlowLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.FlowLayoutPanel1.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
         Me.FlowLayoutPanel1.Location = New System.Drawing.Point(0, 0)
@@ -303,7 +304,7 @@ Partial Class LicenseEntryForm
         Me.FlowLayoutPanel2.Location = New System.Drawing.Point(0, 159)
         Me.FlowLayoutPanel2.Margin = New System.Windows.Forms.Padding(0)
         Me.FlowLayoutPanel2.Name = "FlowLayoutPanel2"
-        Me.FlowLayoutPanel2.Size = New System.Drawing.Size(583, 126)
+        Me.FlowLayoutPanel2.Size = New System.Drawing.Size(583, 545)
         Me.FlowLayoutPanel2.TabIndex = 2
         '
         'EnginePanel
@@ -398,6 +399,7 @@ Partial Class LicenseEntryForm
         Me.AcceptButton = Me.OKButton
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.ClientSize = New System.Drawing.Size(702, 298)
+        Me.ContextMenuStrip = Me.ContextMenuStrip1
         Me.ControlBox = False
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.PictureBox1)

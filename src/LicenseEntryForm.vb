@@ -33,6 +33,12 @@ Partial Friend Class LicenseEntryForm
         mNumEditFields = numEditFields
         mProductCodeForDelegate = productCode
         MySTY = Security
+
+        'make the fields the OK button hands to the delegate editable and visible
+        EngineLicenseCodeTextBox.ReadOnly = False
+        EngineLicenseCodeTextBox.Visible = True
+        Label5.Visible = True
+        ProductIDTextBox.ReadOnly = (numEditFields < 2)
     End Sub
 
     Private Sub LicenseEntryForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -147,12 +147,36 @@ Public Class RZUserAuthentication
         Return result
     End Function
 
+    Public Function EnterLicense(ByVal serialNumber As Long) As UserAuthenticationResult
+        Dim result As UserAuthenticationResult
+        Dim licenseForm As LicenseEntryForm
+
+        result = New UserAuthenticationResult
+        result.mResult = eUserAuthenticationResult.LicenseNotFound
+        result.mInternalResult = eUserAuthenticationInternalResultInfo.AllOK
+        result.mExpirationDate = 0
+        result.mEdition = 0
+        result.mNewerVersionIsAvailable = False
+
+        mSerialNumber = serialNumber
+
+        'the user types the license code into the form, whose OK button hands it to licenseEntryFormOKDelegate
+        licenseForm = New LicenseEntryForm(Nothing, AddressOf licenseEntryFormOKDelegate, result, 2, CLng(mProductCode))
+        licenseForm.ShowDialog()
+        licenseForm.Dispose()
+
+        Return result
+    End Function
+
 #End Region
 
 #Region "Private Methods"
     Private Function refreshFromWeb(ByVal serialNumber As Long, ByVal allSecurityCodes As Byte()()) As UserAuthenticationResult
         Dim result As UserAuthenticationResult
 
+        result = checkCachedWebLicensesFile(allSecurityCodes)
+
+        Return result
     End Function
 #End Region
 

@@ -1,0 +1,2 @@
+Public Class STYClass
+End Class
