@@ -124,9 +124,7 @@ Public Class RZUserAuthentication
         Return 91
 #End If
     End Function
-#End Region
 
-#Region "Public Methods"
     Public Function RefreshLicenseFromWeb(ByVal serialNumber As Long) As UserAuthenticationResult
         Dim result As UserAuthenticationResult
         Dim allSecurityCodes As Byte()()
@@ -178,9 +176,7 @@ Public Class RZUserAuthentication
 
         Return result
     End Function
-#End Region
 
-#Region "Private Methods"
     Private Function licenseEntryFormOKDelegate(ByVal delegateParam As Object, ByVal codeStrs As List(Of String)) As DelegateResult
         Dim allSecurityCodes As Byte()()
         Dim securityCode() As Byte
