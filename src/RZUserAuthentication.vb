@@ -156,8 +156,6 @@ Public Class RZUserAuthentication
         result.mEdition = 0
         result.mNewerVersionIsAvailable = False
 
-        mSerialNumber = serialNumber
-
         'the user types the license code into the form, whose OK button hands it to licenseEntryFormOKDelegate
         licenseForm = New LicenseEntryForm(Nothing, AddressOf licenseEntryFormOKDelegate, result, 2, CLng(mProductCode))
         licenseForm.ShowDialog()
